@@ -19,14 +19,11 @@ Partial Public Class Form1
     Private Sub btnInFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInFile.Click
         Dim fi As Integer
 
-        ' The list is cleared before the dialog opens, so with "Clear list" checked, cancelling
-        ' the dialog still leaves the list empty.
         With OpenFileDialog1
-            'test if file list to be cleared
-            If radClear.Checked = True Then lstInFiles.Items.Clear()
-
             'get input files
             If .ShowDialog = DialogResult.OK Then
+                'test if file list to be cleared
+                If radClear.Checked = True Then lstInFiles.Items.Clear()
                 'if some selected, add to list.
                 If .FileNames.Length > 0 Then
                     'get each file
@@ -75,6 +72,7 @@ Partial Public Class Form1
             ' Indexes 0 to 8 form the header. Slots 3, 5 and 8 stay Nothing and are written as
             ' blank lines. Slot 4 is filled later by processInFiles with the poems declaration.
             Dim outArray(8) As String
+            lineNum = 0
             outArray(0) = "// Define the poems"
             outArray(1) = "// If there are n poems, need n new arrays inside the main one."
             outArray(2) = "// The poem titles are kept in the same arrays as the poems"
@@ -163,21 +161,21 @@ Partial Public Class Form1
         lineCount = 0
         'open input file
         inFile = File.OpenText(inFilename)
+        'temp create the number of poems arrays
+        strPoems = Replace(Space(numPoems), " ", "new Array(),")
+        ' For numPoems = 2, Space gives two blanks, which become "new Array(),new Array(),".
+        ' Dropping the last character leaves "new Array(),new Array()".
+        strPoems = Strings.Left(Replace(Space(numPoems), " ", "new Array(),"), Len(Replace(Space(numPoems), " ", "new Array(),")) - 1)
+        ' This is rewritten for every file, so the declaration ends up matching the poem
+        ' count of the last file.
+        outArray(4) = "var poems = new Array(" & strPoems & ");"
+
         'read lines until end of file
         Do While inFile.Peek <> -1
             'process a line
             strLine = inFile.ReadLine
             'Change all quotation marks to single quotes
             strLine = Replace(strLine, """", "'")
-
-            'temp create the number of poems arrays
-            strPoems = Replace(Space(numPoems), " ", "new Array(),")
-            ' For numPoems = 2, Space gives two blanks, which become "new Array(),new Array(),".
-            ' Dropping the last character leaves "new Array(),new Array()".
-            strPoems = Strings.Left(Replace(Space(numPoems), " ", "new Array(),"), Len(Replace(Space(numPoems), " ", "new Array(),")) - 1)
-            ' This is rewritten for every line read, so the declaration ends up matching the poem
-            ' count of the last file that has lines.
-            outArray(4) = "var poems = new Array(" & strPoems & ");"
 
             'Now redim the output array
             ReDim Preserve outArray(UBound(outArray) + 1)
@@ -198,7 +196,6 @@ Partial Public Class Form1
             'lines in all files
             lineNum = lineNum + 1
 
-            ' lineNum is never reset, so this total keeps growing across repeated runs.
             lblLines.Text = "Total Lines processed: " & Str(lineNum) & _
                 "   Lines processed in this file: " & Str(lineCount) & _
                 "   Poems processed: " & Str(numPoems)
@@ -242,9 +239,9 @@ Partial Public Class Form1
         Dim outFile As StreamWriter
 
         strOutFile = txtOutFile.Text
-        ' InStrRev returns 0 when the path has no backslash. In that case the whole text is the
-        ' file name, and usage.txt is created relative to the current directory.
-        intCount = InStrRev(strOutFile, "\")
+        ' InStrRev returns 0 when the path has no directory separator. In that case the whole text
+        ' is the file name, and usage.txt is created relative to the current directory.
+        intCount = InStrRev(strOutFile, Path.DirectorySeparatorChar)
         strFilename = Mid$(txtOutFile.Text, intCount + 1)
         strOutFile = Strings.Left(strOutFile, intCount)
         strOutFile = strOutFile & "usage.txt"
@@ -266,7 +263,7 @@ Partial Public Class Form1
         Dim outFile As StreamWriter
 
         strOutFile = txtOutFile.Text
-        intCount = InStrRev(strOutFile, "\")
+        intCount = InStrRev(strOutFile, Path.DirectorySeparatorChar)
         strFilename = Mid$(txtOutFile.Text, intCount + 1)
         strOutFile = Strings.Left(strOutFile, intCount)
         strOutFile = strOutFile & "bipta.htm"
