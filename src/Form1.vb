@@ -101,14 +101,14 @@ Partial Public Class Form1
             ReDim Preserve outArray(UBound(outArray) + 1)
             outArray(UBound(outArray)) = "// Define the variables"
             ReDim Preserve outArray(UBound(outArray) + 1)
-            outArray(UBound(outArray)) = "// NOTE - There are n poems, but need n-1 in the PoemNum equation"
+            outArray(UBound(outArray)) = "// NOTE - There are n poems, and PoemNum runs from 0 to n-1"
             ReDim Preserve outArray(UBound(outArray) + 1)
             ReDim Preserve outArray(UBound(outArray) + 1)
             outArray(UBound(outArray)) = "var count=0;"
             ReDim Preserve outArray(UBound(outArray) + 1)
             ' Str puts a leading space before non-negative numbers, and LTrim removes it. With 3
-            ' poems this writes "Math.random() * 2", which rounds to an index from 0 to 2.
-            outArray(UBound(outArray)) = "var poemNum=Math.round(Math.random() * " & LTrim(Str(numPoems - 1)) & ");"
+            ' poems this writes "Math.random() * 3", which floors to an index from 0 to 2, each as likely.
+            outArray(UBound(outArray)) = "var poemNum=Math.floor(Math.random() * " & LTrim(Str(numPoems)) & ");"
 
             ReDim Preserve outArray(UBound(outArray) + 1)
             ReDim Preserve outArray(UBound(outArray) + 1)
@@ -271,7 +271,7 @@ Partial Public Class Form1
         outFile.WriteLine("<html>")
         outFile.WriteLine("")
         outFile.WriteLine("<head>")
-        outFile.WriteLine("<meta http-equiv=""Content-Type"" content=""text/html; charset=windows-1252"">")
+        outFile.WriteLine("<meta http-equiv=""Content-Type"" content=""text/html; charset=utf-8"">")
         outFile.WriteLine("<title>JavaScript Test</title>")
         outFile.WriteLine("</head>")
         outFile.WriteLine("")
