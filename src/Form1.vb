@@ -27,11 +27,9 @@ Partial Public Class Form1
                 'if some selected, add to list.
                 If .FileNames.Length > 0 Then
                     'get each file
-                    Dim strFiles As String
                     For fi = 0 To UBound(.FileNames)
-                        strFiles = .FileNames(fi)
                         'add each file to ListBox
-                        lstInFiles.Items.Add(strFiles)
+                        lstInFiles.Items.Add(.FileNames(fi))
                     Next
                 End If
             End If
@@ -43,9 +41,7 @@ Partial Public Class Form1
         'Get output filename
         With SaveFileDialog1
             If .ShowDialog = DialogResult.OK Then
-                Dim strFile As String
-                strFile = .FileName
-                txtOutFile.Text = strFile
+                txtOutFile.Text = .FileName
             End If
             .Dispose()
         End With
@@ -137,8 +133,7 @@ Partial Public Class Form1
 
         If lstInFiles.Items.Count = 0 Then
             fileErr = True
-            Dim intReturn As MsgBoxResult
-            intReturn = MsgBox("No input files selected!", MsgBoxStyle.Critical, "Input Error")
+            MsgBox("No input files selected!", MsgBoxStyle.Critical, "Input Error")
         End If
     End Sub
 
@@ -146,14 +141,13 @@ Partial Public Class Form1
         'Check to see if output file has been chosen
         If txtOutFile.Text = "" Then
             fileErr = True
-            Dim intReturn As MsgBoxResult
-            intReturn = MsgBox("No output file selected!", MsgBoxStyle.Critical, "Input Error")
+            MsgBox("No output file selected!", MsgBoxStyle.Critical, "Input Error")
         End If
     End Sub
 
     Sub processInFiles(ByVal inFilename As String, ByRef numPoems As Integer, ByRef outArray() As String)
         'Opens the input files and processes the lines
-        Dim lineCount, poemNum As Integer
+        Dim lineCount As Integer
         Dim inFile As StreamReader
         Dim strPoems As String
         Dim strLine As String
