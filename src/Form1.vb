@@ -159,7 +159,7 @@ Partial Public Class Form1
         strPoems = Replace(Space(numPoems), " ", "new Array(),")
         ' For numPoems = 2, Space gives two blanks, which become "new Array(),new Array(),".
         ' Dropping the last character leaves "new Array(),new Array()".
-        strPoems = Strings.Left(Replace(Space(numPoems), " ", "new Array(),"), Len(Replace(Space(numPoems), " ", "new Array(),")) - 1)
+        strPoems = Strings.Left(strPoems, Len(strPoems) - 1)
         ' This is rewritten for every file, so the declaration ends up matching the poem
         ' count of the last file.
         outArray(4) = "var poems = new Array(" & strPoems & ");"
