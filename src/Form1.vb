@@ -125,10 +125,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    ''' <summary>
-    ''' The caller's Boolean is passed ByRef to an Object, so True is copied back into it on return.
-    ''' </summary>
-    Sub checkFileList(ByRef fileErr As Object)
+    Sub checkFileList(ByRef fileErr As Boolean)
         'Check to see if any input files are listed
 
         If lstInFiles.Items.Count = 0 Then
@@ -137,7 +134,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Sub checkOutFile(ByRef fileErr As Object)
+    Sub checkOutFile(ByRef fileErr As Boolean)
         'Check to see if output file has been chosen
         If txtOutFile.Text = "" Then
             fileErr = True
